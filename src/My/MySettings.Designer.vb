@@ -1,0 +1,88 @@
+Option Strict On
+Option Explicit On
+
+
+Namespace My
+    
+    <System.Runtime.CompilerServices.CompilerGeneratedAttribute(),  _
+     System.CodeDom.Compiler.GeneratedCodeAttribute("Microsoft.VisualStudio.Editors.SettingsDesigner.SettingsSingleFileGenerator", "8.0.0.0"),  _
+     System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Advanced)>  _
+    Partial Friend NotInheritable Class MySettings
+        Inherits System.Configuration.ApplicationSettingsBase
+        
+        Private Shared defaultInstance As MySettings = CType(System.Configuration.ApplicationSettingsBase.Synchronized(New MySettings()),MySettings)
+        
+        <System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public Sub New()
+            MyBase.New()
+        End Sub
+        
+#Region "My.Settings Auto-Save Functionality"
+#If _MyType = "WindowsForms" Then
+    Private Shared addedHandler As Boolean
+
+    Private Shared addedHandlerLockObject As New Object
+
+    <System.Diagnostics.DebuggerNonUserCodeAttribute(), System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Advanced)> _
+    Private Shared Sub AutoSaveSettings(ByVal sender As Global.System.Object, ByVal e As Global.System.EventArgs)
+        If My.Application.SaveMySettingsOnExit Then
+            My.Settings.Save()
+        End If
+    End Sub
+#End If
+#End Region
+        
+        Public Shared ReadOnly Property [Default]() As MySettings
+            Get
+                
+#If _MyType = "WindowsForms" Then
+               If Not addedHandler Then
+                    SyncLock addedHandlerLockObject
+                        If Not addedHandler Then
+                            AddHandler My.Application.Shutdown, AddressOf AutoSaveSettings
+                            addedHandler = True
+                        End If
+                    End SyncLock
+                End If
+#End If
+                Return defaultInstance
+            End Get
+        End Property
+        
+        <System.Configuration.UserScopedSettingAttribute(),  _
+         System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         System.Configuration.DefaultSettingValueAttribute("e:")>  _
+        Public Property source() As String
+            Get
+                Return CType(Me("source"),String)
+            End Get
+            Set
+                Me("source") = value
+            End Set
+        End Property
+        
+        <System.Configuration.UserScopedSettingAttribute(),  _
+         System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         System.Configuration.DefaultSettingValueAttribute("My Pictures")>  _
+        Public Property destination() As String
+            Get
+                Return CType(Me("destination"),String)
+            End Get
+            Set
+                Me("destination") = value
+            End Set
+        End Property
+        
+        <System.Configuration.UserScopedSettingAttribute(),  _
+         System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         System.Configuration.DefaultSettingValueAttribute("False")>  _
+        Public Property movefiles() As Boolean
+            Get
+                Return CType(Me("movefiles"),Boolean)
+            End Get
+            Set
+                Me("movefiles") = value
+            End Set
+        End Property
+    End Class
+End Namespace

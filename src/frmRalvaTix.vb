@@ -1,0 +1,154 @@
+Public Class frmRalvaTix
+    'This program takes a source directory and either renames the file names and leaves 
+    'them in place or renames the file names and moves them to a new directory.
+    'The picture files are renamed with their date created time information.
+    'This solves the problem where a bulk rename
+    'cannot rename bursts or an array of pictures to include their time stamp.
+
+    Const BUILD As String = "1.1.1.1"
+
+    Private Sub btnClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnClose.Click
+        Me.Close()
+    End Sub
+
+    Private Sub btnChooseSource_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnChooseSource.Click
+        BrowseSource.ShowDialog()
+        If BrowseSource.SelectedPath <> "" Then
+            txtSource.Text = BrowseSource.SelectedPath
+        End If
+    End Sub
+    Private Sub btnDestination_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDestination.Click
+        BrowseSource.ShowDialog()
+        If BrowseSource.SelectedPath <> "" Then
+            txtDestination.Text = BrowseSource.SelectedPath
+        End If
+    End Sub
+
+    Private Sub btnFile_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnFile.Click
+        Dim strSource As String
+        Dim strDestination As String
+        Dim strFile As String
+        Dim f, i, x, A, B, C As Integer
+        Dim y, p As String
+        Dim strCreated As String
+        Dim fso As Object
+        Dim fo As String
+        Dim d As String
+        Dim Fname As String
+        Dim SourceFiles As Object
+        Dim OneFile As Object
+        Dim strPrefix As String
+        Dim DateTaken As String
+
+        strSource = txtSource.Text
+        strDestination = txtDestination.Text
+        ' With the checkbox clear, the destination box is ignored and files stay in the source
+        ' folder.
+        If chkMoveFiles.CheckState = CheckState.Unchecked Then
+            strDestination = txtSource.Text
+        End If
+        strPrefix = ""
+
+        fso = CreateObject("Scripting.FileSystemObject")
+        SourceFiles = fso.GetFolder(strSource)
+        A = SourceFiles.Files.Count
+        i = 1
+        progFiler.Maximum = A
+
+        If A > 0 Then
+            txtResults.Text = txtResults.Text & "Total Files Found = " & A & vbCrLf
+            For Each OneFile In SourceFiles.Files
+                strFile = CStr(OneFile.Name)
+                txtResults.Text = txtResults.Text & "File #" & i & " = " & strFile
+                ' Counts every file, skipped or not, so the bar reaches the Maximum set from the
+                ' total.
+                progFiler.Increment(1)
+                i = i + 1
+                ' Matches anywhere in the name, ignoring case, not only at the end.
+                If InStr(strFile, ".jpg", CompareMethod.Text) > 0 Or InStr(strFile, ".gif", CompareMethod.Text) Or InStr(strFile, ".tif", CompareMethod.Text) Or InStr(strFile, ".jpeg", CompareMethod.Text) Or InStr(strFile, ".tiff", CompareMethod.Text) Or InStr(strFile, ".raw", CompareMethod.Text) Then
+                    strCreated = CStr(OneFile.DateCreated)
+                    ' The extension is the text after the last dot and is kept unchanged in the
+                    ' new name.
+                    f = InStrRev(strFile, ".", , CompareMethod.Binary)
+                    ' A is reused here for the name length, so it no longer holds the file count
+                    ' after the first picture.
+                    A = Len(strFile)
+                    fo = Strings.Right(strFile, A - f)
+                    B = Len(strCreated)
+                    ' Parsing assumes the created date converts to text as
+                    ' field/field/four-digit-year followed by a space and the time.
+                    C = InStrRev(strCreated, "/")
+                    y = Mid(strCreated, C + 1, 4)
+
+                    x = InStr(strCreated, "/")
+                    d = Strings.Left(strCreated, x - 1)
+                    If Len(d) < 2 Then d = "0" & d
+                    ' The field between the two slashes. Both fields are padded to two digits, so
+                    ' "3/7/2015" gives "2015 03 07".
+                    Fname = Mid(strCreated, (x + 1), (C - x - 1))
+                    If Len(Fname) < 2 Then Fname = "0" & Fname
+                    ' Time part is everything after the year and its space. For "3/7/2015 9:05:12
+                    ' AM", B = 19 and C = 4, so 19 - 4 - 5 = 10 characters gives "9:05:12 AM".
+                    p = Strings.Right(strCreated, (B - C - 5))
+                    ' Colons are not allowed in Windows file names, so they become underscores,
+                    ' for example "9_05_12 AM".
+                    p = Replace(p, ":", "_")
+                    DateTaken = strDestination & "\" & strPrefix & y & " " & d & " " & Fname & " " & p & "." & fo
+
+
+                    ' An existing target is logged and left alone, so no file is ever replaced.
+                    If System.IO.File.Exists(DateTaken) Then
+                        txtResults.Text = txtResults.Text & " -SKIPPED (Already Exists)" & vbCrLf
+                    Else
+                        ' When the destination is the source folder, this only renames the file.
+                        OneFile.Move(DateTaken)
+                        txtResults.Text = txtResults.Text & " -COMPLETE" & vbCrLf
+                    End If
+                Else
+                    txtResults.Text = txtResults.Text & " -SKIPPED (Not a Picture)" & vbCrLf
+                End If
+            Next
+        Else
+            txtResults.Text = txtResults.Text & "There were no files found. Please Check your source folder and try running again." & vbCrLf
+        End If
+        txtResults.Text = txtResults.Text & "Thanks For Using... " & vbCrLf
+        txtResults.Text = txtResults.Text & "This software is Freeware and does not contain spyware" & vbCrLf
+        txtResults.Text = txtResults.Text & "Any Comments, Jane Doe (jane.doe@mail.example)" & vbCrLf
+        txtResults.Text = txtResults.Text & "http://www.photofiler.example" & vbCrLf
+    End Sub
+
+    Private Sub frmRalvaTix_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        lblBuild.Text = lblBuild.Text & BUILD
+        lblStep01.Text = "SOURCE: Choose the location of the Picture files you would like renamed." & vbCrLf
+        lblStep01.Text = lblStep01.Text & "                      The files will be renamed based on the created date and time" & vbCrLf
+        lblStep02.Text = "DESTINATION: If you would like the file renamed and moved select the " & vbCrLf
+        lblStep02.Text = lblStep02.Text & "                            checkbox and choose the destination" & vbCrLf
+
+        ' Applies the same checkbox state rules as the change handler to the initial state.
+        If chkMoveFiles.CheckState = CheckState.Unchecked Then
+            txtDestination.Text = txtSource.Text
+            txtDestination.ReadOnly = True
+            btnDestination.Enabled = False
+
+        End If
+        txtResults.Text = "Please choose the Source and the Destination folders then press the Run Filer button" & vbCrLf
+        txtResults.Text = txtResults.Text & "* Warning: If you choose a destination directory all  " & vbCrLf
+        txtResults.Text = txtResults.Text & "                     the files will be deleted from source folder." & vbCrLf
+
+    End Sub
+
+    Private Sub chkMoveFiles_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkMoveFiles.CheckedChanged
+        Dim TempDest As String
+        TempDest = txtDestination.Text
+        If chkMoveFiles.CheckState = CheckState.Checked Then
+            txtDestination.Text = TempDest
+            txtDestination.ReadOnly = False
+            btnDestination.Enabled = True
+        End If
+        If chkMoveFiles.CheckState = CheckState.Unchecked Then
+            txtDestination.Text = txtSource.Text
+            txtDestination.ReadOnly = True
+            btnDestination.Enabled = False
+        End If
+    End Sub
+End Class
