@@ -50,8 +50,10 @@ Public Class frmRalvaTix
         strPrefix = ""
 
         fso = CreateObject("Scripting.FileSystemObject")
-        SourceFiles = fso.GetFolder(strSource)
-        A = SourceFiles.Files.Count
+        If System.IO.Directory.Exists(strSource) Then
+            SourceFiles = fso.GetFolder(strSource)
+            A = SourceFiles.Files.Count
+        End If
         i = 1
         progFiler.Maximum = A
 
@@ -66,7 +68,7 @@ Public Class frmRalvaTix
                 i = i + 1
                 ' Matches anywhere in the name, ignoring case, not only at the end.
                 If InStr(strFile, ".jpg", CompareMethod.Text) > 0 Or InStr(strFile, ".gif", CompareMethod.Text) Or InStr(strFile, ".tif", CompareMethod.Text) Or InStr(strFile, ".jpeg", CompareMethod.Text) Or InStr(strFile, ".tiff", CompareMethod.Text) Or InStr(strFile, ".raw", CompareMethod.Text) Then
-                    strCreated = CStr(OneFile.DateCreated)
+                    strCreated = CDate(OneFile.DateCreated).ToString(Globalization.CultureInfo.GetCultureInfo("en-US"))
                     ' The extension is the text after the last dot and is kept unchanged in the
                     ' new name.
                     f = InStrRev(strFile, ".", , CompareMethod.Binary)
@@ -75,8 +77,8 @@ Public Class frmRalvaTix
                     A = Len(strFile)
                     fo = Strings.Right(strFile, A - f)
                     B = Len(strCreated)
-                    ' Parsing assumes the created date converts to text as
-                    ' field/field/four-digit-year followed by a space and the time.
+                    ' The created date is in the en-US text form, whatever the system's date format:
+                    ' month/day/four-digit-year followed by a space and the time.
                     C = InStrRev(strCreated, "/")
                     y = Mid(strCreated, C + 1, 4)
 
@@ -99,6 +101,8 @@ Public Class frmRalvaTix
                     ' An existing target is logged and left alone, so no file is ever replaced.
                     If System.IO.File.Exists(DateTaken) Then
                         txtResults.Text = txtResults.Text & " -SKIPPED (Already Exists)" & vbCrLf
+                    ElseIf Not System.IO.Directory.Exists(strDestination) Then
+                        txtResults.Text = txtResults.Text & " -SKIPPED (Destination Not Found)" & vbCrLf
                     Else
                         ' When the destination is the source folder, this only renames the file.
                         OneFile.Move(DateTaken)

@@ -1,4 +1,4 @@
-' Run Filer through the window as the program shows it: rename in place, move, empty source.
+' Run Filer through the window as the program shows it: rename in place, move, empty or missing folders.
 Public Class FilerTests
 
     Private Shared Function NewFolder() As String
@@ -12,10 +12,11 @@ Public Class FilerTests
     End Sub
 
     ' Presses Run Filer on the source folder, moving into the destination when one is given,
-    ' with the date text pinned to en-US; returns the log.
-    Private Shared Function RunFiler(ByVal Source As String, Optional ByVal Destination As String = Nothing) As String
+    ' with the system's date format pinned to the culture given; returns the log.
+    Private Shared Function RunFiler(ByVal Source As String, Optional ByVal Destination As String = Nothing,
+                                     Optional ByVal CultureName As String = "en-US") As String
         Dim Culture = Threading.Thread.CurrentThread.CurrentCulture
-        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("en-US")
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo(CultureName)
         Dim Form = FormTests.Open()
         Try
             Form.Controls("txtSource").Text = Source
@@ -46,6 +47,13 @@ Public Class FilerTests
         Assert.Contains("-COMPLETE", Log)
         Assert.Contains("notes.txt -SKIPPED (Not a Picture)", Log)
         Directory.Delete(Source, True)
+
+        ' A date format with dots, as in de-DE, gives the same name.
+        Source = NewFolder()
+        Picture(Source, "c.jpg", #3/7/2015 9:05:12 AM#)
+        RunFiler(Source, CultureName:="de-DE")
+        Assert.True(File.Exists(Path.Combine(Source, "2015 03 07 9_05_12 AM.jpg")))
+        Directory.Delete(Source, True)
     End Sub
 
     <Fact>
@@ -68,9 +76,14 @@ Public Class FilerTests
     End Sub
 
     <Fact>
-    Public Sub EmptySourceFolderIsReported()
+    Public Sub EmptyOrMissingFoldersAreReported()
         Dim Source = NewFolder()
         Assert.Contains("There were no files found", RunFiler(Source))
+        Assert.Contains("There were no files found", RunFiler(Path.Combine(Source, "missing")))
+
+        Picture(Source, "a.jpg", #3/7/2015 9:05:12 AM#)
+        Assert.Contains("a.jpg -SKIPPED (Destination Not Found)", RunFiler(Source, Path.Combine(Source, "missing")))
+        Assert.True(File.Exists(Path.Combine(Source, "a.jpg")))
         Directory.Delete(Source, True)
     End Sub
 End Class
