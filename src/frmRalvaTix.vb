@@ -12,12 +12,14 @@ Public Class frmRalvaTix
     End Sub
 
     Private Sub btnChooseSource_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnChooseSource.Click
+        BrowseSource.SelectedPath = txtSource.Text
         BrowseSource.ShowDialog()
         If BrowseSource.SelectedPath <> "" Then
             txtSource.Text = BrowseSource.SelectedPath
         End If
     End Sub
     Private Sub btnDestination_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDestination.Click
+        BrowseSource.SelectedPath = txtDestination.Text
         BrowseSource.ShowDialog()
         If BrowseSource.SelectedPath <> "" Then
             txtDestination.Text = BrowseSource.SelectedPath
@@ -56,6 +58,7 @@ Public Class frmRalvaTix
         End If
         i = 1
         progFiler.Maximum = A
+        progFiler.Value = 0
 
         If A > 0 Then
             txtResults.Text = txtResults.Text & "Total Files Found = " & A & vbCrLf
@@ -142,14 +145,14 @@ Public Class frmRalvaTix
     End Sub
 
     Private Sub chkMoveFiles_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkMoveFiles.CheckedChanged
-        Dim TempDest As String
-        TempDest = txtDestination.Text
+        Static TempDest As String
         If chkMoveFiles.CheckState = CheckState.Checked Then
-            txtDestination.Text = TempDest
+            If TempDest <> "" Then txtDestination.Text = TempDest
             txtDestination.ReadOnly = False
             btnDestination.Enabled = True
         End If
         If chkMoveFiles.CheckState = CheckState.Unchecked Then
+            TempDest = txtDestination.Text
             txtDestination.Text = txtSource.Text
             txtDestination.ReadOnly = True
             btnDestination.Enabled = False
