@@ -21,7 +21,7 @@ Partial Class frmRalvaTix
     Private Sub InitializeComponent()
         Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(frmRalvaTix))
         Me.btnClose = New System.Windows.Forms.Button
-        Me.BrowseSource = New System.Windows.Forms.FolderBrowserDialog
+        Me.BrowseFolder = New System.Windows.Forms.FolderBrowserDialog
         Me.btnChooseSource = New System.Windows.Forms.Button
         Me.btnDestination = New System.Windows.Forms.Button
         Me.btnFile = New System.Windows.Forms.Button
@@ -180,7 +180,7 @@ Partial Class frmRalvaTix
     End Sub
     Friend WithEvents btnClose As System.Windows.Forms.Button
     Friend WithEvents txtSource As System.Windows.Forms.TextBox
-    Friend WithEvents BrowseSource As System.Windows.Forms.FolderBrowserDialog
+    Friend WithEvents BrowseFolder As System.Windows.Forms.FolderBrowserDialog
     Friend WithEvents btnChooseSource As System.Windows.Forms.Button
     Friend WithEvents btnDestination As System.Windows.Forms.Button
     Friend WithEvents txtDestination As System.Windows.Forms.TextBox

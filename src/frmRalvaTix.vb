@@ -12,17 +12,17 @@ Public Class frmRalvaTix
     End Sub
 
     Private Sub btnChooseSource_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnChooseSource.Click
-        BrowseSource.SelectedPath = txtSource.Text
-        BrowseSource.ShowDialog()
-        If BrowseSource.SelectedPath <> "" Then
-            txtSource.Text = BrowseSource.SelectedPath
+        BrowseFolder.SelectedPath = txtSource.Text
+        BrowseFolder.ShowDialog()
+        If BrowseFolder.SelectedPath <> "" Then
+            txtSource.Text = BrowseFolder.SelectedPath
         End If
     End Sub
     Private Sub btnDestination_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDestination.Click
-        BrowseSource.SelectedPath = txtDestination.Text
-        BrowseSource.ShowDialog()
-        If BrowseSource.SelectedPath <> "" Then
-            txtDestination.Text = BrowseSource.SelectedPath
+        BrowseFolder.SelectedPath = txtDestination.Text
+        BrowseFolder.ShowDialog()
+        If BrowseFolder.SelectedPath <> "" Then
+            txtDestination.Text = BrowseFolder.SelectedPath
         End If
     End Sub
 
