@@ -30,17 +30,17 @@ Public Class frmRalvaTix
         Dim strSource As String
         Dim strDestination As String
         Dim strFile As String
-        Dim f, i, x, A, B, C As Integer
-        Dim y, p As String
+        Dim intDot, i, intFirstSlash, A, B, intLastSlash As Integer
+        Dim strYear, strTime As String
         Dim strCreated As String
         Dim fso As Object
-        Dim fo As String
-        Dim d As String
-        Dim Fname As String
+        Dim strExtension As String
+        Dim strMonth As String
+        Dim strDay As String
         Dim SourceFiles As Object
         Dim OneFile As Object
         Dim strPrefix As String
-        Dim DateTaken As String
+        Dim strNewPath As String
 
         strSource = txtSource.Text
         strDestination = txtDestination.Text
@@ -74,41 +74,41 @@ Public Class frmRalvaTix
                     strCreated = CDate(OneFile.DateCreated).ToString(Globalization.CultureInfo.GetCultureInfo("en-US"))
                     ' The extension is the text after the last dot and is kept unchanged in the
                     ' new name.
-                    f = InStrRev(strFile, ".", , CompareMethod.Binary)
+                    intDot = InStrRev(strFile, ".", , CompareMethod.Binary)
                     ' A is reused here for the name length, so it no longer holds the file count
                     ' after the first picture.
                     A = Len(strFile)
-                    fo = Strings.Right(strFile, A - f)
+                    strExtension = Strings.Right(strFile, A - intDot)
                     B = Len(strCreated)
                     ' The created date is in the en-US text form, whatever the system's date format:
                     ' month/day/four-digit-year followed by a space and the time.
-                    C = InStrRev(strCreated, "/")
-                    y = Mid(strCreated, C + 1, 4)
+                    intLastSlash = InStrRev(strCreated, "/")
+                    strYear = Mid(strCreated, intLastSlash + 1, 4)
 
-                    x = InStr(strCreated, "/")
-                    d = Strings.Left(strCreated, x - 1)
-                    If Len(d) < 2 Then d = "0" & d
+                    intFirstSlash = InStr(strCreated, "/")
+                    strMonth = Strings.Left(strCreated, intFirstSlash - 1)
+                    If Len(strMonth) < 2 Then strMonth = "0" & strMonth
                     ' The field between the two slashes. Both fields are padded to two digits, so
                     ' "3/7/2015" gives "2015 03 07".
-                    Fname = Mid(strCreated, (x + 1), (C - x - 1))
-                    If Len(Fname) < 2 Then Fname = "0" & Fname
+                    strDay = Mid(strCreated, (intFirstSlash + 1), (intLastSlash - intFirstSlash - 1))
+                    If Len(strDay) < 2 Then strDay = "0" & strDay
                     ' Time part is everything after the year and its space. For "3/7/2015 9:05:12
-                    ' AM", B = 19 and C = 4, so 19 - 4 - 5 = 10 characters gives "9:05:12 AM".
-                    p = Strings.Right(strCreated, (B - C - 5))
+                    ' AM", B = 19 and intLastSlash = 4, so 19 - 4 - 5 = 10 characters gives "9:05:12 AM".
+                    strTime = Strings.Right(strCreated, (B - intLastSlash - 5))
                     ' Colons are not allowed in Windows file names, so they become underscores,
                     ' for example "9_05_12 AM".
-                    p = Replace(p, ":", "_")
-                    DateTaken = strDestination & "\" & strPrefix & y & " " & d & " " & Fname & " " & p & "." & fo
+                    strTime = Replace(strTime, ":", "_")
+                    strNewPath = strDestination & "\" & strPrefix & strYear & " " & strMonth & " " & strDay & " " & strTime & "." & strExtension
 
 
                     ' An existing target is logged and left alone, so no file is ever replaced.
-                    If System.IO.File.Exists(DateTaken) Then
+                    If System.IO.File.Exists(strNewPath) Then
                         txtResults.Text = txtResults.Text & " -SKIPPED (Already Exists)" & vbCrLf
                     ElseIf Not System.IO.Directory.Exists(strDestination) Then
                         txtResults.Text = txtResults.Text & " -SKIPPED (Destination Not Found)" & vbCrLf
                     Else
                         ' When the destination is the source folder, this only renames the file.
-                        OneFile.Move(DateTaken)
+                        OneFile.Move(strNewPath)
                         txtResults.Text = txtResults.Text & " -COMPLETE" & vbCrLf
                     End If
                 Else
