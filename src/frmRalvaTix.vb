@@ -30,7 +30,7 @@ Public Class frmRalvaTix
         Dim strSource As String
         Dim strDestination As String
         Dim strFile As String
-        Dim intDot, i, intFirstSlash, A, B, intLastSlash As Integer
+        Dim intDot, i, intFirstSlash, intFileCount, intLastSlash As Integer
         Dim strYear, strTime As String
         Dim strCreated As String
         Dim fso As Object
@@ -54,14 +54,14 @@ Public Class frmRalvaTix
         fso = CreateObject("Scripting.FileSystemObject")
         If System.IO.Directory.Exists(strSource) Then
             SourceFiles = fso.GetFolder(strSource)
-            A = SourceFiles.Files.Count
+            intFileCount = SourceFiles.Files.Count
         End If
         i = 1
-        progFiler.Maximum = A
+        progFiler.Maximum = intFileCount
         progFiler.Value = 0
 
-        If A > 0 Then
-            txtResults.Text = txtResults.Text & "Total Files Found = " & A & vbCrLf
+        If intFileCount > 0 Then
+            txtResults.Text = txtResults.Text & "Total Files Found = " & intFileCount & vbCrLf
             For Each OneFile In SourceFiles.Files
                 strFile = CStr(OneFile.Name)
                 txtResults.Text = txtResults.Text & "File #" & i & " = " & strFile
@@ -75,11 +75,7 @@ Public Class frmRalvaTix
                     ' The extension is the text after the last dot and is kept unchanged in the
                     ' new name.
                     intDot = InStrRev(strFile, ".", , CompareMethod.Binary)
-                    ' A is reused here for the name length, so it no longer holds the file count
-                    ' after the first picture.
-                    A = Len(strFile)
-                    strExtension = Strings.Right(strFile, A - intDot)
-                    B = Len(strCreated)
+                    strExtension = Strings.Right(strFile, Len(strFile) - intDot)
                     ' The created date is in the en-US text form, whatever the system's date format:
                     ' month/day/four-digit-year followed by a space and the time.
                     intLastSlash = InStrRev(strCreated, "/")
@@ -92,9 +88,9 @@ Public Class frmRalvaTix
                     ' "3/7/2015" gives "2015 03 07".
                     strDay = Mid(strCreated, (intFirstSlash + 1), (intLastSlash - intFirstSlash - 1))
                     If Len(strDay) < 2 Then strDay = "0" & strDay
-                    ' Time part is everything after the year and its space. For "3/7/2015 9:05:12
-                    ' AM", B = 19 and intLastSlash = 4, so 19 - 4 - 5 = 10 characters gives "9:05:12 AM".
-                    strTime = Strings.Right(strCreated, (B - intLastSlash - 5))
+                    ' Time part is everything after the year and its space. "3/7/2015 9:05:12 AM" is 19
+                    ' long and intLastSlash = 4, so 19 - 4 - 5 = 10 characters gives "9:05:12 AM".
+                    strTime = Strings.Right(strCreated, (Len(strCreated) - intLastSlash - 5))
                     ' Colons are not allowed in Windows file names, so they become underscores,
                     ' for example "9_05_12 AM".
                     strTime = Replace(strTime, ":", "_")
